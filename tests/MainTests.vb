@@ -83,8 +83,13 @@ Public Class MainTests
 		form.cboSpeed3.Text = values(4) : form.cboDelay3.Text = values(5)
 	End Sub
 
+	' What is enabled only while the port is open.
+	Private Function OpenOnly() As Control()
+		Return {form.com1Box, form.com2Box, form.com3Box, form.btnRead, form.btnSave, form.btnReset, form.btnStop}
+	End Function
+
 	Private Sub AssertClosedState()
-		Assert.That({form.com1Box, form.com2Box, form.com3Box, form.btnRead, form.btnSave, form.btnReset, form.btnStop}.Any(Function(c) c.Enabled), [Is].False)
+		Assert.That(OpenOnly().Any(Function(c) c.Enabled), [Is].False)
 		Assert.That(form.btnRun.Enabled And form.cboCom.Enabled And form.cboComSpeed.Enabled, [Is].True)
 	End Sub
 
@@ -132,7 +137,7 @@ Public Class MainTests
 		form.cboComSpeed.Text = "9600"
 		Assert.That(Click(form.btnRun), [Is].Empty)
 		Assert.That(form.RS232.IsOpen, [Is].True)
-		Assert.That({form.com1Box, form.com2Box, form.com3Box, form.btnRead, form.btnSave, form.btnReset, form.btnStop}.All(Function(c) c.Enabled), [Is].True)
+		Assert.That(OpenOnly().All(Function(c) c.Enabled), [Is].True)
 		Assert.That(form.btnRun.Enabled Or form.cboCom.Enabled Or form.cboComSpeed.Enabled, [Is].False)
 		Assert.That(Fields(), [Is].All.Empty)
 	End Sub
