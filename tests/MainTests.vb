@@ -180,6 +180,22 @@ Public Class MainTests
 	End Sub
 
 	<Test>
+	Public Sub Write_OnALineThatFailsAfterAnEarlierExchange_IsNotReportedDone()
+		OpenOn(Pty("port"))
+		Hold(0, 5, 0, 5, 0, 5)
+		Click(form.btnStop)
+		PtyPair("unplugged", "line")
+		Dim line = started.Last()
+		form.cboCom.Text = Pty("line")
+		Assert.That(Click(form.btnRun), [Is].Empty)
+		started.Remove(line) : line.Kill() : line.WaitForExit()
+		SetFields("9600", "5", "9600", "5", "9600", "5")
+		Dim seen = Click(form.btnSave)
+		Assert.That(seen, Has.Some.StartsWith("通訊異常: "))
+		Assert.That(seen, Has.No.Member("寫入參數: 參數寫入完成 !!"))
+	End Sub
+
+	<Test>
 	Public Sub Reset_StoresTheFactoryValuesAndClearsTheFields()
 		OpenOn(Pty("port"))
 		Hold(3, 11, 3, 11, 3, 11)
