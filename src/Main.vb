@@ -314,7 +314,7 @@ Public Class Main
 			Loop While (Environment.TickCount - start) <= TimeOut
 
 			ReDim inByte(RS232.BytesToRead - 1)
-			If inByte.Length > 0 Then RS232.Read(inByte, 0, RS232.BytesToRead)
+			If inByte.Length > 0 Then RS232.Read(inByte, 0, inByte.Length)
 		Catch ex As Exception
 			ReDim inByte(-1)
 			MessageBox.Show(ex.Message, "通訊異常", MessageBoxButtons.OK, MessageBoxIcon.Error)
